@@ -12,6 +12,7 @@ Imports System.ComponentModel.Design.Serialization
 
         InitializeComponent()
         MyBase.SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+        Me.GraphicsMode = _enuGraphicsMode
 
     End Sub
 

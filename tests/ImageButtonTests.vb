@@ -85,6 +85,11 @@ Public Class ImageButtonTests
         button.GraphicsMode = ImageButton.Mode.User
         Assert.False(Inner(button, "ButtonTemplate").Visible)
         Assert.True(Inner(button, "ButtonLabel").Visible)
+        ' Made in code with GraphicsMode never set: the default User mode shows the label alone.
+        Dim plain As New ImageButton()
+        Assert.Equal(ImageButton.Mode.User, plain.GraphicsMode)
+        Assert.False(Inner(plain, "ButtonTemplate").Visible)
+        Assert.True(Inner(plain, "ButtonLabel").Visible)
     End Sub
 
     <Fact>
