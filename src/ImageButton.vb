@@ -190,11 +190,11 @@ Imports System.ComponentModel.Design.Serialization
     End Sub
 
     ''' <summary>
-    ''' Enter (13) and Space (32) raise Click directly, not through ButtonLabel_Click, so key
+    ''' Enter and Space raise Click directly, not through ButtonLabel_Click, so key
     ''' presses never advance the reminder counter.
     ''' </summary>
     Private Sub ImageButton_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 32 Then 'typed <ENTER> or <SPACE>
+        If e.KeyChar = ControlChars.Cr Or e.KeyChar = " "c Then 'typed <ENTER> or <SPACE>
             ButtonLabel.Image = _imgPressed
             Me.Refresh()
             'raise Click-Event

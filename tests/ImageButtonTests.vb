@@ -107,7 +107,7 @@ Public Class ImageButtonTests
         Dim button As ImageButton = NewButton(ImageButton.Mode.User)
         Dim log As New List(Of String)
         AddHandler button.Click, Sub(sender, e) log.Add("click")
-        For Each key As Char In {ChrW(13), ChrW(32), "a"c, ChrW(13), "b"c}
+        For Each key As Char In {ControlChars.Cr, " "c, "a"c, ControlChars.Cr, "b"c}
             WatchReminder(log, Sub() Raise(button, "OnKeyPress", New KeyPressEventArgs(key)))
         Next
         Assert.Equal(3, log.Count)
